@@ -12,8 +12,8 @@ Imports System.Web.Script.Serialization
 Imports System.Collections.Generic
 Imports System.Text
 Imports System.Web.HttpContext
-Imports CylazaFx40.Sysatro.CAS.Core
-Imports CylazaFx40.Sysatro.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
 
 Partial Public Class PharmacyStore_PurchaseReturn
     Inherits System.Web.UI.Page

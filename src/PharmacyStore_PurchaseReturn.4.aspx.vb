@@ -82,7 +82,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
         Try
             If _GenFun.ConvertToDate(paramData, _Date, "dd/MM/yyyy") = False Then Throw New Exception("Invalid date")
 
-            Dim value As Integer = New Cylaza.Sysatro.CAS.Domain.PharmacyStoreBLL().CheckMonthlyProcessExists(ObjScreen.Session("StoreCounter"), _Date, "S")
+            Dim value As Integer = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().CheckMonthlyProcessExists(ObjScreen.Session("StoreCounter"), _Date, "S")
             Return value
         Catch ex As Exception
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")

@@ -2,8 +2,8 @@
 
 Imports System
 Imports System.Web.UI.WebControls
-Imports CylazaFx40.Sysatro.CAS.Domain
-Imports CylazaFx40.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports CuteWebUI
 Imports System.Web.UI.HtmlControls
 Imports System.Web.UI

@@ -671,5 +671,206 @@ Partial Public Class pharmacystore_purchasereturn_aspx
         
     End Function
     
+    '''<summary>
+    '''__BuildControldivSearchDiv builds the control tree.
+    '''</summary>
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function __BuildControldivSearchDiv() As System.Web.UI.HtmlControls.HtmlGenericControl
+        
+        Dim ctrl As System.Web.UI.HtmlControls.HtmlGenericControl
+        ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
+        
+        Me.divSearchDiv = ctrl
+        ctrl.TemplateControl = Me
+        
+        ' Begin PropertySet()
+        ctrl.ID = "divSearchDiv"
+        CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "LGBorder")
+        CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 100%; box-sizing: border-box;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) &  _
+                "                padding: 3px; overflow: auto; height: auto; margin-top: 35px; display: none;")
+        
+        ' Start object initialization.
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                    <div>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        <a class=""exportLink"" id=""lnkExportToExcelSearch"">" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <img src=""/Images/Tool_Excel_Small.ico"" />" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            Export To Excel" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        </a>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                    </div>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                    <table style=""width: 100%;"">" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        <tr>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                Return No" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputText
+        Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
+        
+        ctrl1 = __BuildControltxtRetNo()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl1)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                From Date" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputText
+        Dim ctrl2 As System.Web.UI.HtmlControls.HtmlInputText
+        
+        ctrl2 = __BuildControltxtFromDate()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl2)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                To Date" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputText
+        Dim ctrl3 As System.Web.UI.HtmlControls.HtmlInputText
+        
+        ctrl3 = __BuildControltxtToDate()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl3)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                Supplier" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputText
+        Dim ctrl4 As System.Web.UI.HtmlControls.HtmlInputText
+        
+        ctrl4 = __BuildControltxtSupplierSearch()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl4)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputHidden
+        Dim ctrl5 As System.Web.UI.HtmlControls.HtmlInputHidden
+        
+        ctrl5 = __BuildControlhidSupplierCodeSearch()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl5)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        
+        ' Begin HtmlInputButton
+        Dim ctrl6 As System.Web.UI.HtmlControls.HtmlInputButton
+        
+        ctrl6 = __BuildControlbtnFetch()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl6)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </td>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        </tr>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                    </table>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                    "))
+        
+        ' Begin Repeater
+        Dim ctrl7 As System.Web.UI.WebControls.Repeater
+        
+        ctrl7 = __BuildControlrptSearchData()
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl7)
+        
+        CType(ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                "))
+        
+        Return ctrl
+        
+    End Function
+    
+    '''<summary>
+    '''__BuildControl__control147 builds the sub-object tree of a template.
+    '''</summary>
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Sub __BuildControl__control147(ByVal __ctrl As System.Web.UI.Control)
+        
+        ' Begin DataBoundLiteralControl
+        Dim ctrl As System.Web.UI.DataBoundLiteralControl
+        
+        ctrl = __BuildControl__control148()
+        
+        CType(__ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(ctrl)
+        
+    End Sub
+    
+    Public Sub __DataBind__control148(ByVal sender As Object, ByVal e As System.EventArgs)
+        
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        
+        Dim target As System.Web.UI.DataBoundLiteralControl
+        target = CType(sender, System.Web.UI.DataBoundLiteralControl)
+        
+        Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        
+        ' Begin DataBinding
+        
+        target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("PRC_SLNO"), System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(1, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("PR_NO"), System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(3, System.Convert.ToString(_Genfunction.GetDateString(Container.DataItem("PRD_DATE"), "dd/MM/yyyy"), System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(4, System.Convert.ToString(IIf(Container.DataItem("PRC_TYPE") = "C", "Cash", "Credit"), System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(5, System.Convert.ToString(Container.DataItem("SUC_NAME"), System.Globalization.CultureInfo.CurrentCulture))
+        
+        target.SetDataBoundString(6, System.Convert.ToString(IIf(IsDBNull(Container.DataItem("PRC_CANCEL")), "", IIf(Container.DataItem("PRC_CANCEL") = "Y", "<label class='lblCancelStatus'>Cancelled</label>", "")), System.Globalization.CultureInfo.CurrentCulture))
+        
+    End Sub
+    
+    '''<summary>
+    '''__BuildControl__control149 builds the sub-object tree of a template.
+    '''</summary>
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Sub __BuildControl__control149(ByVal __ctrl As System.Web.UI.Control)
+        
+        ' Begin LiteralControl
+        CType(__ctrl, System.Web.UI.IParserAccessor).AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </tbody> </table>" & _
+                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        "))
+        
+    End Sub
+    
+    '''<summary>
+    '''__BuildControlrptSearchData builds the control tree.
+    '''</summary>
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function __BuildControlrptSearchData() As System.Web.UI.WebControls.Repeater
+        
+        Dim ctrl As System.Web.UI.WebControls.Repeater
+        ctrl = New System.Web.UI.WebControls.Repeater()
+        
+        Me.rptSearchData = ctrl
+        
+        ' Begin HeaderTemplate
+        ctrl.HeaderTemplate = New System.Web.UI.CompiledTemplateBuilder(AddressOf Me.__BuildControl__control146)
+        
+        ' Begin ItemTemplate
+        ctrl.ItemTemplate = New System.Web.UI.CompiledTemplateBuilder(AddressOf Me.__BuildControl__control147)
+        
+        ' Begin FooterTemplate
+        ctrl.FooterTemplate = New System.Web.UI.CompiledTemplateBuilder(AddressOf Me.__BuildControl__control149)
+        
+        ' Begin PropertySet()
+        ctrl.ID = "rptSearchData"
+        
+        Return ctrl
+        
+    End Function
+    
 End Class
 End Namespace

@@ -6,37 +6,6 @@ Namespace ASP
 Partial Public Class pharmacystore_purchasereturn_aspx
     Inherits Global.PharmacyStore_PurchaseReturn
 
-    Protected WithEvents DivPopUpPendingBill As HtmlGenericControl
-    Protected WithEvents LBLbillDivTitle As Label
-    Protected WithEvents btnBillDetailsDilogClose As HtmlButton
-    Protected WithEvents txtFrom As TextBox
-    Protected WithEvents txtTo As TextBox
-    Protected WithEvents btnSearchBill As HtmlInputButton
-    Protected WithEvents rptBills As Repeater
-    Protected WithEvents btnOk As HtmlInputButton
-    Protected WithEvents ItemWiseSearch As HtmlGenericControl
-    Protected WithEvents txtcancelReason As HtmlTextArea
-    Protected WithEvents hdnQtyDecimal As HtmlInputHidden
-    Protected WithEvents SummaryDiv As HtmlGenericControl
-    Protected WithEvents divSearchDiv As HtmlGenericControl
-    Protected WithEvents hdnChanged As HtmlInputHidden
-    Protected WithEvents hidSuplierWiseParam As HtmlInputHidden
-    Protected WithEvents hdnNetAmount As HtmlInputHidden
-    Protected WithEvents lblStockAdjval As HtmlGenericControl
-    Protected WithEvents btnNew As HtmlInputButton
-    Protected WithEvents btSave As Button
-    Protected WithEvents btnSave As Button
-    Protected WithEvents btnPrint As Button
-    Protected WithEvents btnView As Button
-    Protected WithEvents btnClose As HtmlInputButton
-    Protected WithEvents hidGST As HtmlInputHidden
-    Protected WithEvents hidSelPrcSlno As HtmlInputHidden
-    Protected WithEvents btnGetDetailsOfReturn As HtmlInputButton
-    Protected WithEvents hidApplogReason As HtmlInputHidden
-    Protected WithEvents btnClearRepeater As HtmlInputButton
-    Protected WithEvents divFooterTools As HtmlGenericControl
-    Protected WithEvents UpdatePanel1 As UpdatePanel
-    Protected WithEvents form1 As HtmlForm
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlDivPopUpPendingBill() As HtmlGenericControl
@@ -48,10 +17,10 @@ Partial Public Class pharmacystore_purchasereturn_aspx
         ' cannot show it. Server code must set Visible to True before a render that needs it.
         ctrl.Visible = False
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "ui-dialog ui-widget ui-widget-content ui-corner-all ui-front ui-draggable ui-resizable")
-        ' The later width of 658px overrides the earlier 50%. The negative margins are half the
-        ' box size: 329 is 658 / 2 and 187 is 374 / 2, which centres the box on the viewport's
-        ' midpoint. If the width or height changes, change the matching margin too.
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 50%; position: fixed; top: 50%; height: 374px; margin-top: -187px;" & vbCrLf & "                left: 50%; width: 658px; margin-left: -329px; z-index: 2;")
+        ' Each property appears once, as the style parser throws on a repeated one. The negative
+        ' margins are half the box size: 329 is 658 / 2 and 187 is 374 / 2, which centres the box
+        ' on the viewport's midpoint. If the width or height changes, change the matching margin too.
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "position: fixed; top: 50%; height: 374px; margin-top: -187px;" & vbCrLf & "                left: 50%; width: 658px; margin-left: -329px; z-index: 2;")
         Dim titleLabel As Label
         Dim closeButton As HtmlButton
         Dim fromTextBox, toTextBox As TextBox
@@ -86,6 +55,191 @@ Partial Public Class pharmacystore_purchasereturn_aspx
         okButton = __BuildControlbtnOk()
         parser.AddParsedSubObject(okButton)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                </table>" & vbCrLf & "            "))
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlLBLbillDivTitle() As Label
+        Dim ctrl As Label = New Label()
+        LBLbillDivTitle = ctrl
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "LBLbillDivTitle"
+        ctrl.Text = ""
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnBillDetailsDilogClose() As HtmlButton
+        Dim ctrl As HtmlButton = New HtmlButton()
+        btnBillDetailsDilogClose = ctrl
+        ctrl.ID = "btnBillDetailsDilogClose"
+        CType(ctrl, IAttributeAccessor).SetAttribute("class", "ui-button ui-widget ui-state-default ui-corner-all ui-button-icon-only ui-dialog-titlebar-close")
+        CType(ctrl, IAttributeAccessor).SetAttribute("role", "button")
+        CType(ctrl, IAttributeAccessor).SetAttribute("aria-disabled", "false")
+        CType(ctrl, IAttributeAccessor).SetAttribute("title", "Close")
+        Dim parser As IParserAccessor = ctrl
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        <span class=""ui-button-icon-primary ui-icon ui-icon-closethick""></span><span class=""ui-button-text"">" & vbCrLf & "                            Close</span>"))
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControltxtFrom() As TextBox
+        Dim ctrl As TextBox = New TextBox()
+        txtFrom = ctrl
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "txtFrom"
+        CType(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px;")
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControltxtTo() As TextBox
+        Dim ctrl As TextBox = New TextBox()
+        txtTo = ctrl
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "txtTo"
+        CType(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px;")
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnSearchBill() As HtmlInputButton
+        Dim ctrl As HtmlInputButton = New HtmlInputButton()
+        btnSearchBill = ctrl
+        CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
+        ctrl.ID = "btnSearchBill"
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "margin-top: 0px; float: right;")
+        ctrl.Value = "Search"
+        CType(ctrl, IAttributeAccessor).SetAttribute("title", "Search Bill")
+        CType(ctrl, IAttributeAccessor).SetAttribute("accesskey", "R")
+        CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton ")
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control150(ByVal __ctrl As Control)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <table class=""GridClass GridRepeaterColor Repeater"" id=""tblBillSearch"">" & vbCrLf &
+            "                        <thead>" & vbCrLf & "                            <tr>" & vbCrLf &
+            "                               	<th  scope=""col"">" & vbCrLf & "                                    Invoice No" & vbCrLf & "                                </th>" & vbCrLf &
+            "                               	<th  scope=""col"">" & vbCrLf & "                                    Invoice Date" & vbCrLf & "                                </th>" & vbCrLf &
+            "                               	<th  scope=""col"">" & vbCrLf & "                                    Invoice Type" & vbCrLf & "                                </th>" & vbCrLf &
+            "                               	<th  scope=""col"">" & vbCrLf & "                                    Invoice Amount" & vbCrLf & "                                </th>" & vbCrLf &
+            "                               	<th  scope=""col"">" & vbCrLf & "                                    select" & vbCrLf & "                                </th>" & vbCrLf &
+            "                            </tr>" & vbCrLf & "                        </thead>" & vbCrLf & "                        <tbody>" & vbCrLf & "                "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control152() As DataBoundLiteralControl
+        Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)
+        ctrl.TemplateControl = Me
+        ctrl.SetStaticString(0, vbCrLf & "                            <tr>" & vbCrLf & "                                <td>" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(1, vbCrLf & "                                    ")
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control152
+        Return ctrl
+    End Function
+
+    Public Sub __DataBind__control152(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
+        target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("puc_finyear"), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    ''' <summary>
+    ''' Builds one of the bill row's hidden inputs, filled from the column when the row is bound.
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlBillHidden(ByVal id As String, ByVal column As String) As HtmlInputHidden
+        Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
+        ctrl.TemplateControl = Me
+        ctrl.ID = id
+        CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+        AddHandler ctrl.DataBinding, Sub(sender As Object, e As System.EventArgs)
+                                         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
+                                         Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
+                                         target.Value = System.Convert.ToString(Container.DataItem(column), System.Globalization.CultureInfo.CurrentCulture)
+                                     End Sub
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control158() As DataBoundLiteralControl
+        Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(6, 5)
+        ctrl.TemplateControl = Me
+        ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(1, vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(2, vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(3, vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(4, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""text-align: right;"">" & vbCrLf & "                                    ")
+        ctrl.SetStaticString(5, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""text-align: center;"">" & vbCrLf & "                                    ")
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control158
+        Return ctrl
+    End Function
+
+    Public Sub __DataBind__control158(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
+        target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("pu_no"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, System.Convert.ToString(Container.DataItem("puc_billno"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("pud_billdate"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(3, System.Convert.ToString(Container.DataItem("puc_type"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(4, System.Convert.ToString(FormatNumber(Container.DataItem("amount"), ADecimal, TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control159() As HtmlInputCheckBox
+        Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
+        ctrl.TemplateControl = Me
+        CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
+        ctrl.ID = "chkAddBillNo"
+        CType(ctrl, IAttributeAccessor).SetAttribute("class", "chkboxClass chkBill")
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control151(ByVal __ctrl As Control)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(__BuildControl__control152())
+        parser.AddParsedSubObject(__BuildControlBillHidden("HidbillNo", "puc_billno"))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
+        parser.AddParsedSubObject(__BuildControlBillHidden("HidbillDate", "pud_billdate"))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
+        parser.AddParsedSubObject(__BuildControlBillHidden("HidpurchaseNo", "pu_no"))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
+        parser.AddParsedSubObject(__BuildControlBillHidden("hidPucSlno", "puc_slno"))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
+        parser.AddParsedSubObject(__BuildControlBillHidden("hidPucType", "puc_type"))
+        parser.AddParsedSubObject(__BuildControl__control158())
+        parser.AddParsedSubObject(__BuildControl__control159())
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                            </tr>" & vbCrLf & "                        "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control160(ByVal __ctrl As Control)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </tbody> </table>" & vbCrLf & "                        "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlrptBills() As Repeater
+        Dim ctrl As Repeater = New Repeater()
+        rptBills = ctrl
+        ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control150))
+        ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control151))
+        ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control160))
+        ctrl.ID = "rptBills"
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlbtnOk() As HtmlInputButton
+        Dim ctrl As HtmlInputButton = New HtmlInputButton()
+        btnOk = ctrl
+        CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
+        ctrl.ID = "btnOk"
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "")
+        ctrl.Value = "Select"
+        CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         Return ctrl
     End Function
 
