@@ -17,7 +17,8 @@ Partial Public Class pharmacystore_purchasereturn_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         ctrl.ID = "txtFooterAmt"
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 86%; text-align: right;")
-        ctrl.Disabled = True
+        ' Read-only rather than disabled, so the browser posts the line amount that AddRow stores.
+        CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
         result = ctrl
         Return result
     End Function
