@@ -7,11 +7,13 @@ port=${PORT:-8080}
 run=/tmp/purchasereturn
 mkdir -p "$run"
 
+[ -f "$run/nginx.pid" ] && nginx -c "$run/nginx.conf" -s stop 2>/dev/null || true
+pkill -f "fastcgi-mono-server4.exe /applications=/:$here/src/" || true
 dotnet build "$here/src/App.vbproj" -nologo -v q
 
 pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
 su postgres -c "psql -q -v ON_ERROR_STOP=1" <<'SQL'
-DROP DATABASE IF EXISTS pharmacy;
+DROP DATABASE IF EXISTS pharmacy WITH (FORCE);
 DROP ROLE IF EXISTS pharmacy;
 CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy';
 CREATE DATABASE pharmacy OWNER pharmacy;
@@ -19,9 +21,6 @@ SQL
 export PGPASSWORD=pharmacy
 psql -q -h 127.0.0.1 -U pharmacy -d pharmacy -v ON_ERROR_STOP=1 -f "$here/src/Database/schema.sql" -f "$here/src/Database/settings.sql"
 
-[ -f "$run/nginx.pid" ] && nginx -c "$run/nginx.conf" -s stop 2>/dev/null || true
-pkill -f "fastcgi-mono-server4.exe /applications=/:$here/src/" || true
-sleep 1
 cat > "$run/nginx.conf" <<CONF
 worker_processes 1;
 pid $run/nginx.pid;

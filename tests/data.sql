@@ -15,3 +15,11 @@ INSERT INTO itembatch (st_code, it_code, itc_batchno, su_code, itd_expdate, itn_
     ('S01', 'IT1', 'B9', 'SUP3', current_date + 30, 11, 15, 5, 'P', 'PU0010', current_date - 30, '1');
 INSERT INTO store_monthclose (st_code, mcc_module, mcd_month) VALUES ('S01', 'S', date_trunc('month', current_date - interval '2 months'));
 INSERT INTO user_menu_rights (ho_code, uc_code, mcc_module, cmenu_uniqueid) VALUES ('H01', 'admin', 'PS', 'ALLOW_CANCEL_PURCHASERETURN');
+INSERT INTO supplier (su_code, suc_name, suc_gsttin) VALUES ('SUP4', 'Delta Drugs', '27PQRSX5678K1Z2');
+INSERT INTO itembatch (st_code, it_code, itc_batchno, su_code, itd_expdate, itn_prate, itn_mrprate, itn_qoh, itc_doctype, itc_docno, itd_docdate, itc_slno) VALUES
+    ('S01', 'IT3', 'B4', 'SUP4', current_date - 1, 40, 60, 8, 'P', 'PU0011', current_date - 400, '1');
+-- A second hospital without GST, with its own store and an expired batch.
+INSERT INTO hospital (ho_code, hoc_name, mhc_gst) VALUES ('H02', 'Second Hospital', 'N');
+INSERT INTO store (st_code, ho_code, stc_name, psn_grnqtydecimal, psc_supp_item) VALUES ('S02', 'H02', 'Second Store', 0, 'N');
+INSERT INTO itembatch (st_code, it_code, itc_batchno, su_code, itd_expdate, itn_prate, itn_mrprate, itn_qoh, itc_doctype, itc_docno, itd_docdate, itc_slno) VALUES
+    ('S02', 'IT2', 'B5', 'SUP2', current_date - 3, 20, 30, 10, 'P', 'PU0012', current_date - 200, '1');
