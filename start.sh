@@ -50,7 +50,7 @@ nohup fastcgi-mono-server4 /applications=/:"$here/src/" /socket=tcp:127.0.0.1:90
 nginx -c "$run/nginx.conf"
 
 url="http://127.0.0.1:$port/stubs/SignIn.aspx"
-for i in $(seq 1 60); do
+for i in $(seq 1 120); do
     curl -sf -o /dev/null "$url" && break
     sleep 1
 done
