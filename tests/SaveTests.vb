@@ -25,13 +25,16 @@ Public Class SaveTests
     End Sub
 
     <Fact>
-    Public Sub SaveRefusesWithoutSupplierOrLines()
+    Public Sub SaveRefusesWithoutSupplierOrLinesOrInAClosedMonth()
         Dim page As New PageClient()
         page.Click("btnSave")
         Assert.Equal({"Select a supplier"}, page.Messages)
         page.Post(page.Supplier("SUP1", "Alpha Pharma"), Button:="btnSave")
         Assert.Equal({"No item found"}, page.Messages)
-        Assert.Equal("", page.Value("hdnPurslno"))
+        Dim closed As New PageClient("H01", "S03")
+        closed.SaveReturn()
+        Assert.Equal({"Month is closed, return cannot be saved"}, closed.Messages)
+        Assert.Equal("", closed.Value("hdnPurslno"))
     End Sub
 
     <Fact>

@@ -23,3 +23,6 @@ INSERT INTO hospital (ho_code, hoc_name, mhc_gst) VALUES ('H02', 'Second Hospita
 INSERT INTO store (st_code, ho_code, stc_name, psn_grnqtydecimal, psc_supp_item) VALUES ('S02', 'H02', 'Second Store', 0, 'N');
 INSERT INTO itembatch (st_code, it_code, itc_batchno, su_code, itd_expdate, itn_prate, itn_mrprate, itn_qoh, itc_doctype, itc_docno, itd_docdate, itc_slno) VALUES
     ('S02', 'IT2', 'B5', 'SUP2', current_date - 3, 20, 30, 10, 'P', 'PU0012', current_date - 200, '1');
+-- A store of H01 whose current month is closed.
+INSERT INTO store (st_code, ho_code, stc_name, psn_grnqtydecimal, psc_supp_item) VALUES ('S03', 'H01', 'Closed Store', 0, 'N');
+INSERT INTO store_monthclose (st_code, mcc_module, mcd_month) VALUES ('S03', 'S', date_trunc('month', current_date));
