@@ -36,7 +36,6 @@ http {
     server {
         listen 127.0.0.1:$port;
         root $here/src;
-        location ~ /(bin|obj|Database)/ { deny all; }
         location / {
             include /etc/nginx/fastcgi_params;
             fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;

@@ -72,8 +72,7 @@ Public Class GridTests
     <Fact>
     Public Sub EditRowChangesTheLineInPlace()
         Dim page As New PageClient()
-        page.AddLine()
-        page.AddLine(Item:="IT3", Batch:="B3", Qty:="2", Rate:="40.00", TaxAmt:="4.00", DocSlno:="2")
+        page.AddTwoLines()
         page.Post(New Dictionary(Of String, String), Image:=page.Lines(0) & "ImageButton1")
         Dim f As String = page.Footer
         Assert.Equal({"IT1", "10", "1", "E"}, {page.Value(f & "hidFooterItemCode"), page.Value(f & "txtFooterQty"), page.Value(f & "hidfootitemslno"), page.Value("hdnMode")})
@@ -86,8 +85,7 @@ Public Class GridTests
     <Fact>
     Public Sub DeleteRowRemovesTheLineAndItsTotals()
         Dim page As New PageClient()
-        page.AddLine()
-        page.AddLine(Item:="IT3", Batch:="B3", Qty:="2", Rate:="40.00", TaxAmt:="4.00", DocSlno:="2")
+        page.AddTwoLines()
         page.Post(New Dictionary(Of String, String), Image:=page.Lines(1) & "imgDelete")
         Assert.Single(page.Lines)
         Assert.Equal("IT1", page.Value(page.Lines(0) & "hiditemitcode"))

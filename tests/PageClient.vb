@@ -184,6 +184,14 @@ Public Class PageClient
         Return Value("hdnPurslno")
     End Function
 
+    ''' <summary>
+    ''' Adds 10 of IT1 at 10.00 (tax 5.00) and 2 of IT3 at 40.00 (tax 4.00).
+    ''' </summary>
+    Public Sub AddTwoLines()
+        AddLine()
+        AddLine(Item:="IT3", Batch:="B3", Qty:="2", Rate:="40.00", TaxAmt:="4.00", DocSlno:="2")
+    End Sub
+
     Public Function Supplier(ByVal Code As String, ByVal Name As String, Optional ByVal GstTin As String = "") As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {{"hidSupplier", Code}, {"txtSupplier", Name}, {"hidSupplierGSTtin", GstTin}}
     End Function

@@ -93,8 +93,7 @@ Public Class SaveTests
     <Fact>
     Public Sub RemovedLinesAreNotSaved()
         Dim page As New PageClient()
-        page.AddLine()
-        page.AddLine(Item:="IT3", Batch:="B3", Qty:="2", Rate:="40.00", TaxAmt:="4.00", DocSlno:="2")
+        page.AddTwoLines()
         Dim values = page.Supplier("SUP1", "Alpha Pharma", "29ABCDE1234F1Z5")
         values(page.Lines(1) & "hidRemoved") = "1"
         page.Post(values, Button:="btnSave")
