@@ -127,6 +127,8 @@ Partial Class PharmacyStore_PurchaseReturn
                             DRtran("ITN_RATE") = DirectCast(.Items(i).FindControl("hiditemrate"), HtmlInputHidden).Value
                             DRtran("ITN_PRNSTVAL") = DirectCast(.Items(i).FindControl("hidprnstval"), HtmlInputHidden).Value
                             DRtran("ITN_TAXPER") = DirectCast(.Items(i).FindControl("hiditemtaxper"), HtmlInputHidden).Value
+                            DRtran("TXC_DESC") = DirectCast(.Items(i).FindControl("hiditemtaxdesc"), HtmlInputHidden).Value
+                            DRtran("TXC_FREEQTYTAX") = DirectCast(.Items(i).FindControl("hidfreeQtyTax"), HtmlInputHidden).Value
                             DRtran("CGSTrate") = Val(DirectCast(.Items(i).FindControl("hidCGSTrate"), HtmlInputHidden).Value)
                             DRtran("SGSTrate") = Val(DirectCast(.Items(i).FindControl("hidSGSTrate"), HtmlInputHidden).Value)
                             DRtran("CGSTper") = Val(DirectCast(.Items(i).FindControl("hidCGSTper"), HtmlInputHidden).Value)
@@ -293,10 +295,10 @@ Partial Class PharmacyStore_PurchaseReturn
                     Dim TempRate As Double
                     Dim Amount As Double = 0
                     Dim tax As Double = 0
-                    ' These totals are taken from every bound line, whatever its REMOVED flag.
+                    ' These totals are taken from every bound line that is not flagged REMOVED.
                     For Each itm1 As RepeaterItem In RptPurchaseReturn.Items
 
-                        If itm1.ItemType = ListItemType.Item Or itm1.ItemType = ListItemType.AlternatingItem Then
+                        If (itm1.ItemType = ListItemType.Item Or itm1.ItemType = ListItemType.AlternatingItem) AndAlso Val(DirectCast(itm1.FindControl("hidRemoved"), HtmlInputHidden).Value) <> 1 Then
                             ' The CGST and SGST labels show the sum of each line's CGSTrate and
                             ' SGSTrate values.
                             CGST = CGST + Val(DirectCast(itm1.FindControl("hidCGSTrate"), HtmlInputHidden).Value)
@@ -431,6 +433,8 @@ Partial Class PharmacyStore_PurchaseReturn
                                 DRtran("ITN_RATE") = DirectCast(.Items(i).FindControl("hiditemrate"), HtmlInputHidden).Value
                                 DRtran("ITN_PRNSTVAL") = DirectCast(.Items(i).FindControl("hidprnstval"), HtmlInputHidden).Value
                                 DRtran("ITN_TAXPER") = DirectCast(.Items(i).FindControl("hiditemtaxper"), HtmlInputHidden).Value
+                                DRtran("TXC_DESC") = DirectCast(.Items(i).FindControl("hiditemtaxdesc"), HtmlInputHidden).Value
+                                DRtran("TXC_FREEQTYTAX") = DirectCast(.Items(i).FindControl("hidfreeQtyTax"), HtmlInputHidden).Value
                                 DRtran("CGSTrate") = Val(DirectCast(.Items(i).FindControl("hidCGSTrate"), HtmlInputHidden).Value)
                                 DRtran("SGSTrate") = Val(DirectCast(.Items(i).FindControl("hidSGSTrate"), HtmlInputHidden).Value)
                                 DRtran("CGSTper") = Val(DirectCast(.Items(i).FindControl("hidCGSTper"), HtmlInputHidden).Value)
@@ -467,7 +471,7 @@ Partial Class PharmacyStore_PurchaseReturn
                                 DRtran("TX_CODE") = DirectCast(.Items(i).FindControl("hiditemtxcode"), HtmlInputHidden).Value
                                 DRtran("ITN_QOH") = DirectCast(.Items(i).FindControl("hiditemPQoh"), HtmlInputHidden).Value
                                 DRtran("SAVED") = DirectCast(.Items(i).FindControl("hidSaved"), HtmlInputHidden).Value
-                                If (e.CommandArgument = DirectCast(.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value) Or (DirectCast(.Items(i).FindControl("hidSaved"), HtmlInputHidden).Value = 1) Then
+                                If (e.CommandArgument = DirectCast(.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value) Then
                                     DRtran("REMOVED") = 1
                                 Else
                                     DRtran("REMOVED") = DirectCast(.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value

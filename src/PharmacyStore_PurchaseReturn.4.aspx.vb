@@ -33,6 +33,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
             End If
             Return True
         Catch ex As Exception
+            _GenFun.RunScript(Me, "ShowError('Error','Something went wrong ');", False)
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Function
@@ -44,8 +45,8 @@ Partial Public Class PharmacyStore_PurchaseReturn
         Try
             btSave.Visible = False
             sSup = IIf(txtSupplierSearch.Value.Trim.Length > 0, hidSupplierCodeSearch.Value.Trim, "")
-            If _GenFun.ConvertToDate(txtFromDate.Value.Trim, fromDate, "dd/MM/yyyy") = False Then _GenFun.RunScript(Me, "ShowError('Warning','Invalid from date ');", True)
-            If _GenFun.ConvertToDate(txtToDate.Value.Trim, ToDate, "dd/MM/yyyy") = False Then _GenFun.RunScript(Me, "ShowError('Warning','Invalid to date ');", True)
+            If _GenFun.ConvertToDate(txtFromDate.Value.Trim, fromDate, "dd/MM/yyyy") = False Then _GenFun.RunScript(Me, "ShowError('Warning','Invalid from date ');", True) : Exit Sub
+            If _GenFun.ConvertToDate(txtToDate.Value.Trim, ToDate, "dd/MM/yyyy") = False Then _GenFun.RunScript(Me, "ShowError('Warning','Invalid to date ');", True) : Exit Sub
             If fromDate > ToDate Then
                 _GenFun.RunScript(Me, "ShowError('Warning','To date should be greater than or equal to from date ');", True)
                 txtToDate.Focus()

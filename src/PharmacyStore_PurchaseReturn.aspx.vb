@@ -194,15 +194,15 @@ Partial Public Class PharmacyStore_PurchaseReturn
                     End If
 
                     cmbType.Value = dtMaster.Rows(0)("PRC_TYPE")
-                    If Not IsDBNull(dtMaster.Rows(0)("PRN_AMOUNT") - dtMaster.Rows(0)("PRN_TAX")) Then
+                    If Not IsDBNull(dtMaster.Rows(0)("PRN_AMOUNT")) Then
                         txtAmount.Value = FormatNumber(CDbl(dtMaster.Rows(0)("PRN_AMOUNT")), Me.ADecimal)
                     End If
 
-                    txtTax.Value = FormatNumber(CDbl(dtMaster.Rows(0)("PRN_TAX")), Me.ADecimal)
+                    txtTax.Value = FormatNumber(CDbl(IIf(IsDBNull(dtMaster.Rows(0)("PRN_TAX")), 0, dtMaster.Rows(0)("PRN_TAX"))), Me.ADecimal)
                     If Not IsDBNull(dtMaster.Rows(0)("PRN_AMOUNT")) Then
                         ' The total is amount plus tax at ADecimal places, e.g. amount 1000 and
                         ' tax 50 show a total of 1050.
-                        txtTotal.Value = FormatNumber(CDbl(dtMaster.Rows(0)("PRN_AMOUNT") + dtMaster.Rows(0)("PRN_TAX")), Me.ADecimal)
+                        txtTotal.Value = FormatNumber(CDbl(dtMaster.Rows(0)("PRN_AMOUNT") + IIf(IsDBNull(dtMaster.Rows(0)("PRN_TAX")), 0, dtMaster.Rows(0)("PRN_TAX"))), Me.ADecimal)
                     End If
                     txtReturnNo.Value = dtMaster.Rows(0)("PR_NO")
                     txtReturnDate.Value = New GenFunction().GetDateString(CDate(dtMaster.Rows(0)("PRD_DATE")), "dd/MM/yyyy")

@@ -208,11 +208,12 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
                     End If
                 Else
-                    btnPrint.Visible = True
+                    btnPrint.Visible = False
                     _GenFun.RunScript(Me, "ShowError('Error','Error on saving');")
                 End If
             End If
         Catch ex As Exception
+            _GenFun.RunScript(Me, "ShowError('Error','Error on saving');")
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
         End Try
     End Sub

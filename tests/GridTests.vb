@@ -76,6 +76,7 @@ Public Class GridTests
         page.Post(New Dictionary(Of String, String), Image:=page.Lines(0) & "ImageButton1")
         Dim f As String = page.Footer
         Assert.Equal({"IT1", "10", "1", "E"}, {page.Value(f & "hidFooterItemCode"), page.Value(f & "txtFooterQty"), page.Value(f & "hidfootitemslno"), page.Value("hdnMode")})
+        Assert.Equal({"GST 5%", "N"}, {page.Value(f & "txtFooterTaxPer"), page.Value(f & "hidffreeQtyTax")})
         page.Post(Values(f & "txtFooterQty", "20", f & "txtFooterTaxAmt", "10.00", f & "hidFCGSTrate", "5.00", f & "hidFSGSTrate", "5.00"), Image:=f & "imgAdd")
         Assert.Equal(2, page.Lines.Count)
         Assert.Equal("20", page.Value(page.Lines(0) & "hiditemqty"))
@@ -90,6 +91,25 @@ Public Class GridTests
         Assert.Single(page.Lines)
         Assert.Equal("IT1", page.Value(page.Lines(0) & "hiditemitcode"))
         AssertTotals(page, "100.00", "5.00", "105.00", "2.50", "2.50")
+        page.Post(New Dictionary(Of String, String), Image:=page.Lines(0) & "ImageButton1")
+        Assert.Equal({"GST 5%", "N"}, {page.Value(page.Footer & "txtFooterTaxPer"), page.Value(page.Footer & "hidffreeQtyTax")})
+    End Sub
+
+    ''' <summary>
+    ''' A saved line that is deleted stays in the grid flagged removed; the other saved lines stay
+    ''' as they were, and the totals of a later add leave the removed line out.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletedSavedLineStaysRemovedAndOutOfTheTotals()
+        Dim page As New PageClient()
+        page.AddTwoLines()
+        Dim lines As List(Of String) = page.Lines
+        page.Post(Values(lines(0) & "hidSaved", "1", lines(1) & "hidSaved", "1"), Image:=lines(1) & "imgDelete")
+        Assert.Equal("IT1", page.Value(page.Lines.Single() & "hiditemitcode"))
+        AssertTotals(page, "100.00", "5.00", "105.00", "2.50", "2.50")
+        page.AddLine(Item:="IT2", Batch:="B2", Qty:="1", Rate:="20.00", TaxAmt:="2.00", DocSlno:="3")
+        Assert.Equal(2, page.Lines.Count)
+        AssertTotals(page, "120.00", "7.00", "127.00", "3.50", "3.50")
     End Sub
 
     <Fact>

@@ -153,7 +153,7 @@ Public Class PageClient
         Dim half As String = (Val(TaxAmt) / 2).ToString("0.00")
         Dim values As New Dictionary(Of String, String) From {
             {"hidFooterItemCode", Item}, {"txtFooterItemDesc", "Item " & Item}, {"txtFooterBatchName", Batch}, {"hidFooterBatchCode", Batch}, {"hidFooterExpDate", "31/12/2030"},
-            {"txtFooterQty", Qty}, {"txtFreeQty", Free}, {"txtFooterRate", Rate}, {"txtFooterTaxPer", "GST 5%"}, {"hidftaxper", "5"}, {"txtFooterTaxAmt", TaxAmt},
+            {"txtFooterQty", Qty}, {"txtFreeQty", Free}, {"txtFooterRate", Rate}, {"txtFooterTaxPer", "GST 5%"}, {"hidftaxper", "5"}, {"hidffreeQtyTax", "N"}, {"txtFooterTaxAmt", TaxAmt},
             {"txtFooterAmt", (Val(Qty) * Val(Rate) + Val(TaxAmt)).ToString("0.00")}, {"hidFCGSTrate", half}, {"hidFSGSTrate", half}, {"hidFCGSTper", "2.5"}, {"hidFSGSTper", "2.5"},
             {"hidFCGSTratio", "50"}, {"hidFSGSTratio", "50"}, {"hidfootersucode", "SUP1"}, {"hidfooterbatchqty", "200"}, {"hidfooterdoctype", DocType},
             {"hidfooterdocno", DocNo}, {"hidfooterdocdt", "01/12/2026"}, {"hidfooteritcslno", DocSlno}, {"hidfooterprate", Rate}, {"hidfooterprnstval", "0"},

@@ -277,7 +277,7 @@ Partial Public Class pharmacystore_purchasereturn_aspx
         target = CType(sender, Global.System.Web.UI.DataBoundLiteralControl)
         Container = CType(target.BindingContainer, Global.System.Web.UI.WebControls.RepeaterItem)
 
-        target.SetDataBoundString(0, Global.System.Convert.ToString(FormatNumber(Container.DataItem("ITN_TOTAMNT"), ADecimal, Global.Microsoft.VisualBasic.TriState.UseDefault, Global.Microsoft.VisualBasic.TriState.UseDefault, Global.Microsoft.VisualBasic.TriState.[False]), Global.System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, Global.System.Convert.ToString(FormatNumber(IIf(IsDBNull(Container.DataItem("ITN_TOTAMNT")), 0, Container.DataItem("ITN_TOTAMNT")), ADecimal, Global.Microsoft.VisualBasic.TriState.UseDefault, Global.Microsoft.VisualBasic.TriState.UseDefault, Global.Microsoft.VisualBasic.TriState.[False]), Global.System.Globalization.CultureInfo.CurrentCulture))
 
     End Sub
 
