@@ -4,7 +4,6 @@ Imports System
 Imports System.Web.UI.WebControls
 Imports Cylaza.Mediware.CAS.Domain
 Imports Cylaza.Mediware.CAS.Core
-Imports CuteWebUI
 Imports System.Web.UI.HtmlControls
 Imports System.Web.UI
 Imports System.Globalization
