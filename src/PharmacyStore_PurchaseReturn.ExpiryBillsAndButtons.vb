@@ -41,45 +41,35 @@ Partial Public Class PharmacyStore_PurchaseReturn
                     tmpDt.Columns.Add("SGSTrate")
                     chkGstInterState.Disabled = True
                     Dim taxPer As Double
-                    Dim taxRate As Double
+                    Dim itemRate As Double
                     Dim finalQty As Double
-                    Dim enteredQty As Double
-                    Dim per75Qty As Double
                     Dim taxAmount As String
-                    Dim interstateTaxRate As Double
                     For n As Integer = 0 To tmpDt.Rows.Count - 1
                         taxPer = Convert.ToDouble(tmpDt.Rows(n)("ITN_TAXPER"))
-                        taxRate = Convert.ToDouble(tmpDt.Rows(n)("ITN_RATE"))
+                        itemRate = Convert.ToDouble(tmpDt.Rows(n)("ITN_RATE"))
                         finalQty = Convert.ToDouble(tmpDt.Rows(n)("ITN_QTY"))
-                        enteredQty = Convert.ToDouble(tmpDt.Rows(n)("ITN_QTY"))
-                        per75Qty = Convert.ToDouble("0")
                         If Not hidGST.Value.Trim = "Y" Then
                             taxPer = 0
                         End If
-                        taxAmount = FormatNumber(Convert.ToDouble(finalQty * (taxRate * taxPer / 100)).ToString, ADecimal, , , TriState.False)
+                        taxAmount = FormatNumber(Convert.ToDouble(finalQty * (itemRate * taxPer / 100)).ToString, ADecimal, , , TriState.False)
                         Dim round As Double
                         round = Math.Abs(Convert.ToDouble(taxAmount) - Math.Truncate(Convert.ToDouble(taxAmount)))
                         round = FormatNumber(round, ADecimal, , , TriState.False) * 100
                         If round <> 0 AndAlso FormatNumber(round, ADecimal, , , TriState.UseDefault) Mod 2 <> 0 Then
                             taxAmount = FormatNumber(Convert.ToDouble(taxAmount) + 0.01, ADecimal, , , TriState.False)
                         End If
-                        Dim itemTotalAmt As Double = (finalQty * taxRate) + taxAmount
                         taxAmount = FormatNumber(taxAmount, ADecimal, , , TriState.False)
-                        itemTotalAmt = FormatNumber(itemTotalAmt.ToString, ADecimal, , , TriState.False)
-                        finalQty = FormatNumber(finalQty.ToString, ADecimal, , , TriState.False)
-                        Dim mrp As String = "N"
+                        Dim registeredSupplier As String = "N"
                         Dim gstTin As String = hidSupplierGSTtin.Value.Trim
                         If gstTin.Length > 0 Then
                             If gstTin.IndexOf("NotApplicableInEditMode") >= 0 Then
-                                mrp = "N"
+                                registeredSupplier = "N"
                             Else
-                                mrp = "Y"
+                                registeredSupplier = "Y"
                             End If
                         End If
 
                         ' GST split
-
-                        Dim interstateTax As Double = 0
                         Dim cgstPer As Double = 0, sgstPer As Double = 0, cgstRate As Double = 0, sgstRate As Double = 0
                         Dim cgstRatio = tmpDt.Rows(n)("CGSTratio")
                         Dim sgstRatio = tmpDt.Rows(n)("SGSTratio")
@@ -104,12 +94,11 @@ Partial Public Class PharmacyStore_PurchaseReturn
                                 sgstRate = FormatNumber(CDec(taxAmount) - CDec(cgstRate), ADecimal, , , TriState.False)
                             End If
                         End If
-                        If (mrp = "N" And hidGST.Value = "Y") Then
+                        If (registeredSupplier = "N" And hidGST.Value = "Y") Then
                             cgstPer = 0
                             sgstPer = 0
                             cgstRate = 0
                             sgstRate = 0
-                            cgstPer = 0
                             taxAmount = 0
                         End If
                         tmpDt.Rows(n)("CGSTper") = cgstPer
@@ -122,19 +111,19 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
                     ' GST totals
 
-                    Dim mrpTotal As Double = 0
+                    Dim amountTotal As Double = 0
                     Dim taxAmt As Double = 0
                     Dim totalValue As Double = 0
                     Dim iValueCgst As Double = 0
                     Dim iValueSgst As Double = 0
                     For Each dr As DataRow In tmpDt.Select("[REMOVED]<>1")
-                        mrpTotal += dr("ITN_QTY") * dr("ITN_RATE")
+                        amountTotal += dr("ITN_QTY") * dr("ITN_RATE")
                         taxAmt += dr("ITN_TAXAMT")
                         iValueCgst += dr("CGSTrate")
                         iValueSgst += dr("SGSTrate")
                     Next
-                    totalValue = mrpTotal + taxAmt
-                    txtAmount.Value = FormatNumber(mrpTotal, ADecimal, , , TriState.False)
+                    totalValue = amountTotal + taxAmt
+                    txtAmount.Value = FormatNumber(amountTotal, ADecimal, , , TriState.False)
                     txtTax.Value = FormatNumber(taxAmt, ADecimal, , , TriState.False)
                     txtTotal.Value = FormatNumber(totalValue, ADecimal, , , TriState.False)
                     LBLvalueCGST.Text = FormatNumber(iValueCgst, ADecimal, , , TriState.False)
@@ -152,11 +141,8 @@ Partial Public Class PharmacyStore_PurchaseReturn
             End If
             CalculateGST()
         Catch ex As Exception
-            Dim _GenFun As New GenFunction
             _GenFun.RunScript(Me, "ShowError('Warning','Failed to fetch expired items ');")
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Current.Request.RawUrl, ex)
-        Finally
-
         End Try
     End Sub
     ''gst
@@ -184,11 +170,9 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
     Protected Sub btnView_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnView.Click
 
-        Dim strReason As String = txtcancelReason.Value
-        Dim dttemp As New Object
-        dttemp = _psBLL.CancelPurchaseReturn(hdnPurslno.Value, Session("StoreCounter"), txtReturnNo.Value.Trim(), hidApplogReason.Value.Trim())
-        If TypeOf dttemp Is Boolean Then
-            If CBool(dttemp) Then
+        Dim result As Object = _psBLL.CancelPurchaseReturn(hdnPurslno.Value, Session("StoreCounter"), txtReturnNo.Value.Trim(), hidApplogReason.Value.Trim())
+        If TypeOf result Is Boolean Then
+            If CBool(result) Then
                 _GenFun.RunScript(Me, "ShowError('Info','Data deleted successfully');")
                 hdnChanged.Value = "0"
                 LoadRepeater(hdnPurslno.Value)
@@ -196,7 +180,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                 _GenFun.RunScript(Me, "ShowError('Error','Failed to delete data');")
             End If
         Else
-            _GenFun.RunScript(Me, "ShowError('Error','" & dttemp & "');")
+            _GenFun.RunScript(Me, "ShowError('Error','" & result & "');")
         End If
         _GenFun.RunScript(Me, "$('#divReturndialog').dialog('destroy');", True)
     End Sub
@@ -215,7 +199,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
     End Function
 
 
-    Private Sub CheckStockaddjvalParam()
+    Private Sub CheckStockAdjvalParam()
         Try
             Dim tmpValue As String = _psBLL.GetHOCStockAdjvalParam()
             Select Case tmpValue.Trim
@@ -226,16 +210,14 @@ Partial Public Class PharmacyStore_PurchaseReturn
                     lblStockAdjval.Visible = False
             End Select
         Catch ex As Exception
-            Dim _GenFun As New GenFunction
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
         End Try
     End Sub
 
     Protected Sub btnImgLoadBill_Click(sender As Object, e As ImageClickEventArgs) Handles btnImgLoadBill.Click
         Try
-            Dim dt As New DataTable
-            Dim sb As New StringBuilder
-            Dim str1 As String
+            Dim dt As DataTable
+            Dim whereClause As String = ""
             If Len(Trim(txtSupplier.Value)) <= 0 Then
                 _GenFun.RunScript(Me, "ShowError('Warning','Select any supplier ');$('#txtSupplier').focus();", True)
                 Exit Sub
@@ -243,30 +225,28 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
             Dim strFrom As String = txtFrom.Text
             Dim strTo As String = txtTo.Text
-            Dim dtFrom As Date, dttFrom As Date
-            Dim dtTo As Date, dttTo As Date
+            Dim dtFrom As Date
+            Dim dtTo As Date
             _GenFun.ConvertToDate(strFrom, dtFrom, "dd/MM/yyyy")
             _GenFun.ConvertToDate(strTo, dtTo, "dd/MM/yyyy")
             If Not txtBillNo.Value = "" Then
                 txtFrom.Text = ""
                 txtTo.Text = ""
-                str1 = str1 & " And Puc_Billno = '" & txtBillNo.Value.Trim.Replace("'", "''") & "' "
+                whereClause = whereClause & " And Puc_Billno = '" & txtBillNo.Value.Trim.Replace("'", "''") & "' "
                 txtFrom.Text = Date.Now.Date.AddMonths(-1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 txtTo.Text = Date.Now.Date.AddDays(-1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
             Else
                 If Not strFrom = "" And Not strTo = "" Then
-                    str1 = str1 & " And Purmast.pud_billdate Between To_Date ('" & dtFrom.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00',  'dd/MM/yyyy hh24:mi:ss') " _
+                    whereClause = whereClause & " And Purmast.pud_billdate Between To_Date ('" & dtFrom.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00',  'dd/MM/yyyy hh24:mi:ss') " _
                     & " And To_Date('" & dtTo.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59',  'dd/MM/yyyy hh24:mi:ss') "
                 End If
             End If
-            dt = _psBLL.GRNloadPurchasebills(Session("StoreCounter"), hidSupplier.Value, str1)
+            dt = _psBLL.GRNloadPurchasebills(Session("StoreCounter"), hidSupplier.Value, whereClause)
 
             If Not IsNothing(dt) Then
                 If dt.Rows.Count > 0 Then
-                    If Not IsNothing(dt) Then
-                        rptBills.DataSource = dt
-                        rptBills.DataBind()
-                    End If
+                    rptBills.DataSource = dt
+                    rptBills.DataBind()
                 Else
                     _GenFun.RunScript(Me, "ShowError('Warning','No bill found');", True)
                     Exit Sub
@@ -278,7 +258,6 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
             End If
         Catch ex As Exception
-            Dim _GenFun As New GenFunction
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
             _GenFun.RunScript(Me, "ShowError('Error','Failed to load PO list ');", True)
         End Try
@@ -308,7 +287,6 @@ Partial Public Class PharmacyStore_PurchaseReturn
                 Exit Sub
             End If
         Catch ex As Exception
-            Dim _GenFun As New GenFunction
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex)
             _GenFun.RunScript(Me, "ShowError('Error','Failed to take PO ');", True)
         End Try

@@ -35,9 +35,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
         Me.ADecimal = dtInv.Rows(0)("HON_DECIMAL")
         Me.QtyDecimal = _psBLL.GetStoreParams(Session("StoreCounter")).Rows(0)("PSN_GRNQTYDECIMAL")
 
-        Dim dtPOMast As New DataTable
-
-        dtPOMast = _psBLL.GetPurchaseOrderParameters(Session("StoreCounter"), Session("HoCode"))
+        Dim dtPOMast As DataTable = _psBLL.GetPurchaseOrderParameters(Session("StoreCounter"), Session("HoCode"))
         If dtPOMast.Rows.Count > 0 Then
             ' Both "Y" and "S" turn on supplier-wise item selection; any other value turns it off.
             If dtPOMast.Rows(0)("PSC_SUPP_ITEM") = "Y" Or dtPOMast.Rows(0)("PSC_SUPP_ITEM") = "S" Then
@@ -64,8 +62,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
         ' so postbacks keep the user's entries.
         If Not Page.IsPostBack Then
             cmbType.Value = "R"
-            Dim No As String = _psBLL.GetPurchaseRetNumber(Session("StoreCounter").ToString)
-            txtReturnNo.Value = No
+            txtReturnNo.Value = _psBLL.GetPurchaseRetNumber(Session("StoreCounter").ToString)
             txtAmount.Value = FormatNumber("0", Me.ADecimal)
             txtTax.Value = FormatNumber("0", Me.ADecimal)
             txtTotal.Value = FormatNumber("0", Me.ADecimal)
@@ -98,7 +95,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
             End If
         End If
         ' These steps run on every request, postbacks included.
-        CheckStockaddjvalParam()
+        CheckStockAdjvalParam()
         _GenFun.RunScript(Me, "CheckBillTick();", True)
         ' This runs after LoadRights on every load, so its result decides whether Save is shown:
         ' hidden whenever an existing return is loaded, shown for a new one.
@@ -118,14 +115,12 @@ Partial Public Class PharmacyStore_PurchaseReturn
     Private Sub LoadRights()
 
         Dim objMenu As New Cylaza.Mediware.CAS.Domain.MenuBLL()
-        Dim dtRights As New DataTable
-
-        dtRights = objMenu.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "PS", "S", "")
+        Dim dtRights As DataTable = objMenu.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "PS", "S", "")
 
 
         Me.ViewState("Rights") = dtRights
         ' Save is shown only to users who hold the ALLOW_CANCEL_PURCHASERETURN menu right.
-        If CType(Me.ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_CANCEL_PURCHASERETURN'").Count > 0 Then
+        If dtRights.Select("CMENU_UNIQUEID='ALLOW_CANCEL_PURCHASERETURN'").Count > 0 Then
             btSave.Visible = True
         Else
             btSave.Visible = False
@@ -205,7 +200,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                         txtTotal.Value = FormatNumber(CDbl(dtMaster.Rows(0)("PRN_AMOUNT") + IIf(IsDBNull(dtMaster.Rows(0)("PRN_TAX")), 0, dtMaster.Rows(0)("PRN_TAX"))), Me.ADecimal)
                     End If
                     txtReturnNo.Value = dtMaster.Rows(0)("PR_NO")
-                    txtReturnDate.Value = New GenFunction().GetDateString(CDate(dtMaster.Rows(0)("PRD_DATE")), "dd/MM/yyyy")
+                    txtReturnDate.Value = _GenFun.GetDateString(CDate(dtMaster.Rows(0)("PRD_DATE")), "dd/MM/yyyy")
                     txtSupplier.Disabled = True
                     txtBillNo.Disabled = True
                     txtnarration.Disabled = True
