@@ -13,8 +13,7 @@ Partial Class PharmacyStore_PurchaseReturn
     ''' </summary>
     Protected Sub RptPurchaseReturn_ItemCommand(source As Object, e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles RptPurchaseReturn.ItemCommand
         Try
-            Dim tbtranmas As DataTable
-            tbtranmas = New DataTable()
+            Dim tbtranmas As New DataTable()
             Dim DRtran As DataRow
             ' Every column is created without a type, so each one holds text. Numbers written
             ' below are stored as strings and are turned back into numbers by Val or late-bound
@@ -63,7 +62,7 @@ Partial Class PharmacyStore_PurchaseReturn
             tbtranmas.Columns.Add(New DataColumn("TXC_DESC"))
             tbtranmas.Columns.Add(New DataColumn("TXC_FREEQTYTAX"))
 
-            Select Case e.CommandName.ToString
+            Select Case e.CommandName
                 Case "AddRow"
 
                     ' The footer is the last child of the repeater, and each command locates it by
@@ -108,9 +107,7 @@ Partial Class PharmacyStore_PurchaseReturn
                     End If
 
                     ' A False result abandons the add and leaves the grid as posted.
-                    Dim TrueFalse As Boolean = CheckGRNQtyAndFreeQty()
-                    If (TrueFalse = False) Then Exit Sub
-                    ctr = Nothing
+                    If Not CheckGRNQtyAndFreeQty() Then Exit Sub
                     ' The grid's lines exist only in each item's hidden inputs. On every add the
                     ' table is rebuilt from them, the footer line is merged in, and the whole grid
                     ' is rebound. Rows flagged REMOVED are carried along with the rest.
@@ -263,11 +260,10 @@ Partial Class PharmacyStore_PurchaseReturn
                     ' The row from the edit branch is already in the table and now carries the
                     ' footer's document and item keys, so this filter finds it and it is not added
                     ' twice. A new row is still detached and Select cannot see it, so a new line
-                    ' that passed the check at 159 is always added here.
+                    ' that passed the duplicate check above is always added here.
                     If tbtranmas.Select("ITC_DOCTYPE='" & DirectCast(cntrcheck.FindControl("hidfooterdoctype"), HtmlInputHidden).Value & "' AND [ITC_DOCNO]='" & DirectCast(cntrcheck.FindControl("hidfooterdocno"), HtmlInputHidden).Value & "' AND [ITC_SLNO]='" & DirectCast(cntrcheck.FindControl("hidfooteritcslno"), HtmlInputHidden).Value & "' AND [IT_CODE]='" & DirectCast(cntrcheck.FindControl("hidFooterItemCode"), HtmlInputHidden).Value & "' ").Count = 0 Then
                         tbtranmas.Rows.Add(DRtran)
                     End If
-                    cntrcheck = Nothing
                     ' AcceptChanges marks every row unchanged. Nothing here writes the table
                     ' anywhere; it only feeds the rebind.
                     tbtranmas.AcceptChanges()
@@ -280,14 +276,12 @@ Partial Class PharmacyStore_PurchaseReturn
                     ' tax split cannot change under lines already entered. It is released only
                     ' when the grid is empty.
                     If RptPurchaseReturn.Items.Count > 0 Then
-                        DirectCast(chkGstInterState, HtmlInputCheckBox).Disabled = True
+                        chkGstInterState.Disabled = True
 
                     Else
-                        DirectCast(chkGstInterState, HtmlInputCheckBox).Disabled = False
+                        chkGstInterState.Disabled = False
 
                     End If
-
-                    LBLvalueCGST.Text = "asdsf"
 
                     Dim CGST As Double = 0
                     Dim SGST As Double = 0
@@ -406,7 +400,6 @@ Partial Class PharmacyStore_PurchaseReturn
                                 DirectCast(ctr.FindControl("txtFooterItemDesc"), HtmlInputText).Focus()
                                 DirectCast(ctr.FindControl("hidftaxper"), HtmlInputHidden).Value = DirectCast(RptPurchaseReturn.Items(i).FindControl("hiditemtaxper"), HtmlInputHidden).Value
                                 DirectCast(ctr.FindControl("hidffreeQtyTax"), HtmlInputHidden).Value = DirectCast(RptPurchaseReturn.Items(i).FindControl("hidfreeQtyTax"), HtmlInputHidden).Value
-                                ctr = Nothing
                             End If
                         Next
 
@@ -495,10 +488,10 @@ Partial Class PharmacyStore_PurchaseReturn
                     RptPurchaseReturn.DataBind()
 
                     If RptPurchaseReturn.Items.Count > 0 Then
-                        DirectCast(chkGstInterState, HtmlInputCheckBox).Disabled = True
+                        chkGstInterState.Disabled = True
 
                     Else
-                        DirectCast(chkGstInterState, HtmlInputCheckBox).Disabled = False
+                        chkGstInterState.Disabled = False
 
                     End If
 
@@ -587,7 +580,6 @@ Partial Class PharmacyStore_PurchaseReturn
                     ' "O" must be one of the values in DRPretType, or this assignment throws.
                     DirectCast(ctr.FindControl("DRPretType"), DropDownList).SelectedValue = "O"
                     DirectCast(ctr.FindControl("txtFooterItemDesc"), HtmlInputText).Focus()
-                    ctr = Nothing
                     _GenFun.RunScript(Me, "$('body').find('#divDictionary').hide();", True)
             End Select
         Catch ex As Exception
