@@ -6,35 +6,33 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
     Public Function CheckGRNQtyAndFreeQty() As Boolean
         Try
-            Dim dtGetGrnQty As New DataTable, ItCode As String = "", DocNo As String = "", Doctype As String = "", ItCslNo As String = ""
+            Dim dtGetGrnQty As DataTable, ItCode As String = "", DocNo As String = "", Doctype As String = "", ItCslNo As String = ""
             Dim ctrl As Control = RptPurchaseReturn.Controls(RptPurchaseReturn.Controls.Count - 1).Controls(0) 'footer
             ItCode = CType(ctrl.FindControl("hidFooterItemCode"), HtmlControls.HtmlInputHidden).Value
             DocNo = CType(ctrl.FindControl("hidfooterdocno"), HtmlControls.HtmlInputHidden).Value
             Doctype = CType(ctrl.FindControl("hidfooterdoctype"), HtmlControls.HtmlInputHidden).Value
             ItCslNo = CType(ctrl.FindControl("hidfooteritcslno"), HtmlControls.HtmlInputHidden).Value
-            ctrl = Nothing
             If Doctype = "P" Or Doctype = "G" Then
                 If Request("QtyCheck") = "Y" Then
                     dtGetGrnQty = _psBLL.GetGRNQtyAndFreeQty(ItCode, DocNo, Doctype, ItCslNo)
-                    Dim footerctrl As Control = RptPurchaseReturn.Controls(RptPurchaseReturn.Controls.Count - 1).Controls(0)
-                    If Val(CType(footerctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Value) > dtGetGrnQty.Rows(0)("Qty") + dtGetGrnQty.Rows(0)("Free") Then
+                    If Val(CType(ctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Value) > dtGetGrnQty.Rows(0)("Qty") + dtGetGrnQty.Rows(0)("Free") Then
                         _GenFun.RunScript(Me, "ShowError('Warning','Item Qty cannot be Greater than " & dtGetGrnQty.Rows(0)("Qty") & "');", False)
-                        CType(footerctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Value = ""
-                        CType(footerctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Focus()
+                        CType(ctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Value = ""
+                        CType(ctrl.FindControl("txtFooterQty"), HtmlControls.HtmlInputText).Focus()
                         Return False
-                    ElseIf Val(CType(footerctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Value) > dtGetGrnQty.Rows(0)("Free") Then
+                    ElseIf Val(CType(ctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Value) > dtGetGrnQty.Rows(0)("Free") Then
                         _GenFun.RunScript(Me, "ShowError('Warning','Item Free Qty cannot be Greater than " & dtGetGrnQty.Rows(0)("Free") & " ');", False)
-                        CType(footerctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Value = ""
-                        CType(footerctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Focus()
+                        CType(ctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Value = ""
+                        CType(ctrl.FindControl("txtFreeQty"), HtmlControls.HtmlInputText).Focus()
                         Return False
                     End If
-                    footerctrl = Nothing
                 End If
             End If
             Return True
         Catch ex As Exception
             _GenFun.RunScript(Me, "ShowError('Error','Something went wrong ');", False)
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            Return False
         End Try
     End Function
 
@@ -77,14 +75,12 @@ Partial Public Class PharmacyStore_PurchaseReturn
 
     <WebMethod()> _
     Public Shared Function CheckMonthlyProcessexists(ByVal paramData As String) As Integer
-        Dim ObjScreen As New PharmacyStore_PurchaseReturn
         Dim _GenFun As New GenFunction
         Dim _Date As Date
         Try
             If _GenFun.ConvertToDate(paramData, _Date, "dd/MM/yyyy") = False Then Throw New Exception("Invalid date")
 
-            Dim value As Integer = New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().CheckMonthlyProcessExists(ObjScreen.Session("StoreCounter"), _Date, "S")
-            Return value
+            Return New Cylaza.Mediware.CAS.Domain.PharmacyStoreBLL().CheckMonthlyProcessExists(System.Web.HttpContext.Current.Session("StoreCounter"), _Date, "S")
         Catch ex As Exception
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             If ex.Message.Contains("Invalid date") Then
