@@ -24,7 +24,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                 Exit Sub
             End If
             Dim PrtDto As New PurchaseReturnDTO
-            Dim InValidSupplierTin As Boolean = False
+            Dim ValidSupplierTin As Boolean = False
             With PrtDto
                 .MastSuCode = hidSupplier.Value
                 .BillNo = txtBillNo.Value
@@ -59,17 +59,17 @@ Partial Public Class PharmacyStore_PurchaseReturn
                     End If
                     If Len(Trim(hidSupplierGSTtin.Value)) > 0 AndAlso hidSupplierGSTtin.Value.Contains("NotApplicableInEditMode") = False Then
                         .RegisteredSupplier = "Y"
-                        InValidSupplierTin = True
+                        ValidSupplierTin = True
                     ElseIf Len(Trim(hidSupplierGSTtin.Value)) > 0 AndAlso hidSupplierGSTtin.Value.Contains("NotApplicableInEditMode") = True Then
                         .RegisteredSupplier = UCase(Trim(hidSupplierGSTtin.Value).Replace("NotApplicableInEditMode", ""))
                         If .RegisteredSupplier = "Y" Then
-                            InValidSupplierTin = True
+                            ValidSupplierTin = True
                         End If
                     End If
                 Else
                     .InterStateGST = False
                 End If
-                If InValidSupplierTin = False AndAlso hidGST.Value = "Y" Then
+                If ValidSupplierTin = False AndAlso hidGST.Value = "Y" Then
                     .InterStateGST = False
                     .IGSTAMT = 0
                     .CGSTAMT = 0
@@ -99,7 +99,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                         _dtoprdetl.PurType = CType(.Items(i).FindControl("hiditempurtype"), HtmlInputHidden).Value
                         _dtoprdetl.MrpType = CType(.Items(i).FindControl("hiditemmrptype"), HtmlInputHidden).Value
                         _dtoprdetl.Mrp = Val(CType(.Items(i).FindControl("hiditemmrprate"), HtmlInputHidden).Value)
-                        _dtoprdetl.ActMarp = Val(CType(.Items(i).FindControl("hiditemmrprate"), HtmlInputHidden).Value)
+                        _dtoprdetl.ActMrp = Val(CType(.Items(i).FindControl("hiditemmrprate"), HtmlInputHidden).Value)
                         _dtoprdetl.StripQty = Val(CType(.Items(i).FindControl("hiditemitnstrip"), HtmlInputHidden).Value)
                         _dtoprdetl.PackQty = Val(CType(.Items(i).FindControl("hiditemitnbox"), HtmlInputHidden).Value)
                         _dtoprdetl.TaxCode = CType(.Items(i).FindControl("hiditemtxcode"), HtmlInputHidden).Value
@@ -108,8 +108,8 @@ Partial Public Class PharmacyStore_PurchaseReturn
                         _dtoprdetl.Qoh = Val(CType(.Items(i).FindControl("hiditemPQoh"), HtmlInputHidden).Value)
                         _dtoprdetl.Stockable = CType(.Items(i).FindControl("hiditemstockable"), HtmlInputHidden).Value
                         _dtoprdetl.BatchRqd = CType(.Items(i).FindControl("hiditembatchrqd"), HtmlInputHidden).Value
-                        _dtoprdetl.Saved = If(CType(.Items(i).FindControl("hidSaved"), HtmlInputHidden).Value = 1, True, False)
-                        _dtoprdetl.Removed = If(CType(.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value = 1, True, False)
+                        _dtoprdetl.Saved = CType(.Items(i).FindControl("hidSaved"), HtmlInputHidden).Value = 1
+                        _dtoprdetl.Removed = CType(.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value = 1
                         _dtoprdetl.TaxSalPer = CType(.Items(i).FindControl("hidTxnsalper"), HtmlInputHidden).Value
                         _dtoprdetl.RtnType = CType(.Items(i).FindControl("hidRetType"), HtmlInputHidden).Value
                         _GenFun.ConvertToDate(CType(.Items(i).FindControl("hiditemexpdt"), HtmlInputHidden).Value, _dtoprdetl.ExpDate, "dd/MM/yyyy")
@@ -151,7 +151,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                             _dtoprdetl.Samt = 0
                             _dtoprdetl.Iamt = 0
                         End If
-                        If InValidSupplierTin = False AndAlso hidGST.Value = "Y" Then
+                        If ValidSupplierTin = False AndAlso hidGST.Value = "Y" Then
                             _dtoprdetl.Cper = 0
                             _dtoprdetl.Sper = 0
                             _dtoprdetl.Iper = 0
@@ -171,14 +171,13 @@ Partial Public Class PharmacyStore_PurchaseReturn
                 Dim _prdItemsExist = _prdetails.FindAll(Function(a) a.Removed = False)
                 If _prdItemsExist.Count = 0 AndAlso hdnPurslno.Value.Trim.Length = 0 Then
                     _GenFun.RunScript(Me, "ShowError('Warning','No item found');")
-                    Dim repeaterItem As Control = RptPurchaseReturn.Controls(RptPurchaseReturn.Controls.Count - 1).Controls(0)
-                    CType(repeaterItem.FindControl("txtFooterItemDesc"), HtmlInputText).Focus()
+                    Dim footer As Control = RptPurchaseReturn.Controls(RptPurchaseReturn.Controls.Count - 1).Controls(0)
+                    CType(footer.FindControl("txtFooterItemDesc"), HtmlInputText).Focus()
                     Exit Sub
                 End If
                 .PurchaseRetDetl = _prdetails
             End With
             Dim _savedvalue As Object
-            _savedvalue = New Object
             If hdnPurslno.Value.Trim.Length = 0 Then
                 _savedvalue = _psBLL.SavePurchaseReturn(PrtDto, "S")
 

@@ -44,7 +44,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public PurType As String
         Public MrpType As String
         Public Mrp As Double
-        Public ActMarp As Double
+        Public ActMrp As Double
         Public StripQty As Double
         Public PackQty As Double
         Public TaxCode As String
