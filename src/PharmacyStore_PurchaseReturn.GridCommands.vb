@@ -290,23 +290,23 @@ Partial Class PharmacyStore_PurchaseReturn
                     Dim Amount As Double = 0
                     Dim tax As Double = 0
                     ' These totals are taken from every bound line that is not flagged REMOVED.
-                    For Each itm1 As RepeaterItem In RptPurchaseReturn.Items
+                    For Each item As RepeaterItem In RptPurchaseReturn.Items
 
-                        If (itm1.ItemType = ListItemType.Item Or itm1.ItemType = ListItemType.AlternatingItem) AndAlso Val(DirectCast(itm1.FindControl("hidRemoved"), HtmlInputHidden).Value) <> 1 Then
+                        If (item.ItemType = ListItemType.Item Or item.ItemType = ListItemType.AlternatingItem) AndAlso Val(DirectCast(item.FindControl("hidRemoved"), HtmlInputHidden).Value) <> 1 Then
                             ' The CGST and SGST labels show the sum of each line's CGSTrate and
                             ' SGSTrate values.
-                            CGST = CGST + Val(DirectCast(itm1.FindControl("hidCGSTrate"), HtmlInputHidden).Value)
-                            SGST = SGST + Val(DirectCast(itm1.FindControl("hidSGSTrate"), HtmlInputHidden).Value)
+                            CGST = CGST + Val(DirectCast(item.FindControl("hidCGSTrate"), HtmlInputHidden).Value)
+                            SGST = SGST + Val(DirectCast(item.FindControl("hidSGSTrate"), HtmlInputHidden).Value)
 
-                            TempQty = Val(DirectCast(itm1.FindControl("hiditemqty"), HtmlInputHidden).Value)
-                            TempRate = Val(DirectCast(itm1.FindControl("hiditemrate"), HtmlInputHidden).Value)
+                            TempQty = Val(DirectCast(item.FindControl("hiditemqty"), HtmlInputHidden).Value)
+                            TempRate = Val(DirectCast(item.FindControl("hiditemrate"), HtmlInputHidden).Value)
 
                             ' Amount is paid quantity times rate, and free quantity adds nothing.
                             ' Tax is the line's stored tax amount and is not recomputed here. With
                             ' quantity 10, rate 12.50 and tax 15.00, the line adds 125.00 to the
                             ' amount, 15.00 to the tax and 140.00 to the grand total.
                             Amount = Amount + (TempQty * TempRate)
-                            tax = tax + Val(DirectCast(itm1.FindControl("hiditemtaxamt"), HtmlInputHidden).Value)
+                            tax = tax + Val(DirectCast(item.FindControl("hiditemtaxamt"), HtmlInputHidden).Value)
                         End If
                     Next
 

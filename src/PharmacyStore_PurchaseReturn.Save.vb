@@ -30,7 +30,7 @@ Partial Public Class PharmacyStore_PurchaseReturn
                 .BillNo = txtBillNo.Value
                 .Narration = txtnarration.Value
                 .PrnAmount = Val(txtAmount.Value.Trim)
-                .prnTax = Val(txtTax.Value)
+                .PrnTax = Val(txtTax.Value)
                 .StCode = Session("StoreCounter")
                 .UserCode = Session("UserCode")
                 .MultiHospitalCode = Session("HoCode")

@@ -120,7 +120,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                             " prn_amount, prn_tax, prn_cgstamt, prn_sgstamt, prn_igstamt, prc_igstbill, prc_regsupplier, uc_code)" &
                             " VALUES (@p0, @p1, @p2, @p3, current_date, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17)",
                             {PrcSlno, Dto.StCode, Dto.MultiHospitalCode, PrNo, Dto.MastSuCode, NullIfBlank(Dto.BillNo), If(Dto.BillDate = Date.MinValue, Nothing, CObj(Dto.BillDate)),
-                             NullIfBlank(Dto.PucSlno), Dto.Narration, Dto.Prc_Type, Dto.PrnAmount, Dto.prnTax, Dto.CGSTAMT, Dto.SGSTAMT, Dto.IGSTAMT,
+                             NullIfBlank(Dto.PucSlno), Dto.Narration, Dto.Prc_Type, Dto.PrnAmount, Dto.PrnTax, Dto.CGSTAMT, Dto.SGSTAMT, Dto.IGSTAMT,
                              If(Dto.InterStateGST, "Y", "N"), Dto.RegisteredSupplier, Dto.UserCode}).ExecuteNonQuery()
                         Dim LineNo As Integer = 0
                         For Each Line As PurchaseReturnDetlDTO In Dto.PurchaseRetDetl.FindAll(Function(a) a.Removed = False)

@@ -8,7 +8,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public BillNo As String
         Public Narration As String
         Public PrnAmount As Double
-        Public prnTax As Double
+        Public PrnTax As Double
         Public StCode As String
         Public UserCode As String
         Public MultiHospitalCode As String
