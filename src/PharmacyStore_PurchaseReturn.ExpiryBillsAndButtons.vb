@@ -10,7 +10,6 @@ Imports System.Web.Services.WebService
 Imports System.Data.SqlClient
 Imports System.Web.Script.Serialization
 Imports System.Collections.Generic
-Imports System.Text
 Imports System.Web.HttpContext
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
